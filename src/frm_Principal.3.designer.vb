@@ -1,0 +1,5 @@
+Partial Class frm_Principal
+    Inherits System.Windows.Forms.Form
+
+
+End Class

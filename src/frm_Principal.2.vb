@@ -318,6 +318,75 @@ Partial Public Class frm_Principal
     End Function
 
     ''' <summary>
+    ''' Columns of PROVEEDORES and the boxes that show them.
+    ''' </summary>
+    Private Function CamposProveedor() As Dictionary(Of String, Control)
+        Return New Dictionary(Of String, Control) From {
+            {"Proveedor", txtnombre}, {"Direccion", txtDireccion}, {"CP", txtCP}, {"Telefono", txtTlfFijo}, {"Fax", txtFax},
+            {"Contacto", txtContacto}, {"NIF", txtNIF}, {"Poblacion", txtPoblacion}, {"Provincia", txtProvincia}, {"Pais", txtPais},
+            {"Email", txtEmail}, {"FormaPago", txtFPago}, {"Impuesto", txtImpuesto}, {"RecargoEquivalencia", txtRecEquiv},
+            {"DiasPago", txtPago}, {"Vencimiento1", txtVencimiento1}, {"Vencimiento2", txtVencimiento2}, {"Vencimiento3", txtVencimiento3},
+            {"Banco", txtBanco}, {"Cuenta1", txtCuenta1}, {"Cuenta2", txtCuenta2}, {"Cuenta3", txtCuenta3}, {"Cuenta4", txtCuenta4},
+            {"CuentaBancaria", txtCuentaBancaria}, {"Transporte", txtTransporte}, {"Observaciones", txtObservaciones},
+            {"URL", txtURL}, {"Descuento", cbDescuento}, {"Portes", cb_portes}}
+    End Function
+
+    ''' <summary>
+    ''' Shows the supplier of the grid's current row, or blank fields when there is none. The
+    ''' change gate stays closed while the boxes are filled and opens afterwards.
+    ''' </summary>
+    Public Sub MostrarEmpleado()
+        _allowLimitOverride = False
+        ClearFields()
+        _editAction = ""
+
+        If grid_Proveedores.CurrentRow IsNot Nothing Then
+            Dim reader As DataTableReader = _database.ConsultaBD_DataTableReader("SELECT * FROM PROVEEDORES WHERE CODCLIENTE=?", grid_Proveedores.CurrentRow.Cells("CODCLIENTE").Value)
+            If reader.Read Then
+                txtcodigo.Text = reader!CODCLIENTE.ToString()
+                For Each campo As KeyValuePair(Of String, Control) In CamposProveedor()
+                    campo.Value.Text = reader(campo.Key).ToString()
+                Next
+
+                picFoto.Tag = reader!Foto.ToString()
+                If IO.File.Exists(picFoto.Tag) Then picFoto.Load(picFoto.Tag)
+                picColor.Tag = reader!Color.ToString()
+                If picColor.Tag <> "" Then
+                    picColor.BackColor = Color.FromArgb(CInt(picColor.Tag))
+                    lblEjemploColor.BackColor = picColor.BackColor
+                    lblEjemploColor.Visible = True
+                End If
+            End If
+        End If
+
+        _allowLimitOverride = True
+    End Sub
+
+    ''' <summary>
+    ''' Writes the displayed supplier to PROVEEDORES: an UPDATE when its code is stored, else an
+    ''' INSERT. False when ValidateInput refuses it.
+    ''' </summary>
+    Private Function guardar_datos() As Boolean
+        If Not ValidateInput() Then Return False
+
+        Dim campos As Dictionary(Of String, Control) = CamposProveedor()
+        Dim columnas As New List(Of String)(campos.Keys)
+        Dim valores As New List(Of Object)
+        For Each campo As Control In campos.Values
+            valores.Add(campo.Text)
+        Next
+        columnas.AddRange({"Foto", "Color"})
+        valores.AddRange({picFoto.Tag, picColor.Tag, txtcodigo.Text})
+
+        If _database.ConsultaBD_DataTableReader("SELECT CODCLIENTE FROM PROVEEDORES WHERE CODCLIENTE=?", txtcodigo.Text).Read Then
+            _database.ConsultaBD_DataTable("UPDATE PROVEEDORES SET " & Join(columnas.ConvertAll(Function(c) c & "=?").ToArray(), ", ") & " WHERE CODCLIENTE=?", valores.ToArray())
+        Else
+            _database.ConsultaBD_DataTable("INSERT INTO PROVEEDORES (" & Join(columnas.ToArray(), ", ") & ", CODCLIENTE) VALUES (" & Join(valores.ConvertAll(Function(v) "?").ToArray(), ", ") & ")", valores.ToArray())
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
     ''' A click on the photo box opens the photo selection.
     ''' </summary>
     Private Sub OnRefreshClicked(sender As Object, e As EventArgs) Handles picFoto.Click

@@ -341,6 +341,7 @@ Partial Public Class frm_Principal
         _allowLimitOverride = True
 
         InitializeComponent()
+        tmrIdiomas.Enabled = True
 
         'Rescatamos el idioma con el que hay que colorear el formulario
         '////////////////////////////////////////////////////////////////

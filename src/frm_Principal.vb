@@ -75,6 +75,14 @@ Partial Public Class frm_Principal
 
 #Region "Generador de Codigo"
 
+    ' Acciones de edición que guarda _editAction: alta, modificación y borrado.
+    Private Const C_LEER As String = "LEER"
+    Private Const C_MODIFICANDO As String = "MODIFICANDO"
+    Private Const C_ELIMINAR As String = "ELIMINAR"
+
+    ' Código que se propone cuando no hay ningún proveedor.
+    Private Const CAIRES As String = "1"
+
 #End Region
 
 #Region "Constructor"

@@ -3,6 +3,7 @@
 ' raises its error, as OleDb does.
 Imports System.Data.OleDb
 Imports Mono.Data.Sqlite
+Imports System.Text.RegularExpressions
 
 Namespace Global.Utilidades
 
@@ -26,7 +27,9 @@ Namespace Global.Utilidades
         End Function
 
         ''' <summary>
-        ''' Runs a statement and returns its rows; each ? in the text takes the next of valores.
+        ''' Runs a statement and returns its rows; each ? in the text takes the next of valores. As Jet
+        ''' does, a column that is an unnamed expression is named Expr1000 for the first column of the
+        ''' select list, Expr1001 for the second, and so on (SQLite names it by its text).
         ''' </summary>
         Public Function ConsultaBD_DataTable(ByVal sql As String, ByVal ParamArray valores() As Object) As DataTable
             Dim tabla As New DataTable
@@ -38,6 +41,9 @@ Namespace Global.Utilidades
                     tabla.Load(lector)
                 End Using
             End Using
+            For Each columna As DataColumn In tabla.Columns
+                If Not Regex.IsMatch(columna.ColumnName, "^[^\W\d]\w*$") Then columna.ColumnName = "Expr" & (1000 + columna.Ordinal)
+            Next
             Return tabla
         End Function
 

@@ -18,14 +18,15 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         ''' <summary>
-        ''' The value of "Data Source" in the connection string, or "" when it has none.
+        ''' The value of "Data Source" in the connection string with its backslashes made slashes, the
+        ''' separator here, or "" when it has none.
         ''' </summary>
         Public ReadOnly Property DataSource As String
             Get
                 For Each parte As String In ConnectionString.Split(";"c)
                     Dim par() As String = parte.Split(New Char() {"="c}, 2)
                     If par.Length = 2 AndAlso String.Equals(par(0).Trim(), "Data Source", StringComparison.OrdinalIgnoreCase) Then
-                        Return par(1).Trim()
+                        Return par(1).Trim().Replace("\", "/")
                     End If
                 Next
                 Return ""
@@ -55,7 +56,7 @@ Namespace Global.System.Data.OleDb
         End Property
 
         Public Sub Open()
-            Dim ruta As String = DataSource.Replace("\", "/")
+            Dim ruta As String = DataSource
             If Not File.Exists(ruta) Then
                 Dim esquema As String = File.ReadAllText(Path.ChangeExtension(ruta, ".sql"))
                 Using nueva As New SqliteConnection("Data Source=" & ruta)

@@ -35,11 +35,15 @@ Namespace Global.Utilidades
             formulario.ResumeLayout()
         End Sub
 
+        ''' <summary>
+        ''' The children are scaled before their container: a control with no font of its own shows
+        ''' its container's, which would otherwise be scaled once more at each level.
+        ''' </summary>
         Private Sub Escalar(ByVal controles As Control.ControlCollection, ByVal fx As Double, ByVal fy As Double)
             For Each c As Control In controles
+                Escalar(c.Controls, fx, fy)
                 c.SetBounds(CInt(c.Left * fx), CInt(c.Top * fy), CInt(c.Width * fx), CInt(c.Height * fy))
                 c.Font = New Font(c.Font.FontFamily, CSng(c.Font.Size * Math.Min(fx, fy)), c.Font.Style)
-                Escalar(c.Controls, fx, fy)
             Next
         End Sub
 

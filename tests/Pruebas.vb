@@ -60,6 +60,13 @@ Public Class Pruebas
         GetType(frm_Principal).GetField(nombre, BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(_form, valor)
     End Sub
 
+    ''' <summary>
+    ''' Raises the button's Click, as a click does; PerformClick does nothing while a notice is open.
+    ''' </summary>
+    Private Sub Pulsar(nombre As String)
+        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Caja(nombre), {EventArgs.Empty})
+    End Sub
+
     Private Function Caja(nombre As String, Optional padre As Control = Nothing) As Control
         Return If(padre, _form).Controls.Find(nombre, True)(0)
     End Function
@@ -82,6 +89,25 @@ Public Class Pruebas
         reloj.Start()
     End Sub
 
+    ''' <summary>
+    ''' Shows the window: the licence check opens its notice, and accion runs on the window behind it
+    ''' before the notice is closed, which closes the window. A failure in accion fails the test.
+    ''' </summary>
+    Private Sub DetrasDelAviso(accion As Action)
+        Dim fallo As Exception = Nothing
+        AlAbrirse(Sub(f)
+                      Try
+                          accion()
+                      Catch ex As Exception
+                          fallo = ex
+                      End Try
+                      f.Close()
+                  End Sub)
+        _form.Show()
+        Application.DoEvents()
+        If fallo IsNot Nothing Then Throw fallo
+    End Sub
+
     Private Sub Guardar(codigo As Long, nombre As String, Optional borrado As Integer = 0)
         Sql("INSERT INTO PROVEEDORES (CODCLIENTE, Proveedor, Borrado) VALUES (?, ?, ?)", codigo, nombre, borrado)
     End Sub
@@ -98,6 +124,75 @@ Public Class Pruebas
         Guardar(57, "Ana")
         Llamar("AssignNextCode")
         Assert.AreEqual("58", Caja("txtcodigo").Text)
+    End Sub
+
+    <Test>
+    Public Sub EditaGuardaYCancelaConLosBotones()
+        Guardar(4, "Ana")
+        Abrir()
+        DetrasDelAviso(Sub()
+                           MostrarEnGrid()
+                           Llamar("MostrarEmpleado")
+                           Assert.IsFalse(Caja("fm_boton").Visible)
+                           Caja("txtnombre").Text = "Ana María"
+                           Assert.IsTrue(Caja("fm_boton").Visible)
+                           Pulsar("cmdAceptar")
+                           Assert.AreEqual("Ana María", Sql("SELECT Proveedor FROM PROVEEDORES WHERE CODCLIENTE=4").Rows(0)(0))
+                           Caja("txtnombre").Text = "Rosa"
+                           Pulsar("cmdCancelar")
+                           Assert.IsFalse(Caja("fm_boton").Visible)
+                           Assert.AreEqual("Ana María", Caja("txtnombre").Text)
+                       End Sub)
+    End Sub
+
+    <Test>
+    Public Sub ElContadorDePosicionSubeYBaja()
+        Abrir()
+        DetrasDelAviso(Sub()
+                           Pulsar("bt_botonSig")
+                           Pulsar("bt_botonSig")
+                           Assert.AreEqual("2", Caja("lblPos").Text)
+                           Assert.IsTrue(Caja("bt_botonAnt").Visible)
+                           Pulsar("bt_botonAnt")
+                           Assert.IsTrue(Caja("bt_botonAnt").Visible)
+                           Pulsar("bt_botonAnt")
+                           Assert.AreEqual("0", Caja("lblPos").Text)
+                           Assert.IsFalse(Caja("bt_botonAnt").Visible)
+                       End Sub)
+    End Sub
+
+    <Test>
+    Public Sub LaVentanaEsUnicaHastaQueSeCierra()
+        Dim conexion = Utilidades.ConexionBD.AbrirConexion()._conexion, tamaño As New Utilidades.Redimensionar(conexion, "", "")
+        _form = frm_Principal.Instance(conexion, "", "", tamaño, "ESP")
+        Assert.AreSame(_form, frm_Principal.Instance(conexion, "", "", tamaño, "ESP"))
+        Llamar("OnExitClicked", _form, EventArgs.Empty)
+        Dim otra As frm_Principal = frm_Principal.Instance(conexion, "", "", tamaño, "ESP")
+        Assert.AreNotSame(_form, otra)
+        _form.Dispose()
+        _form = otra
+        Llamar("OnExitClicked", _form, EventArgs.Empty)
+    End Sub
+
+    <Test>
+    Public Sub AlAbrirCadaLetraSeEscalaUnaVez()
+        Abrir()
+        Assert.AreNotEqual(8.25F, Caja("Label10").Font.Size)
+        Assert.AreEqual(Caja("Label10").Font.Size, Caja("Label24").Font.Size)
+    End Sub
+
+    <Test>
+    Public Sub ElNombreDeLaBDEsElDelFichero()
+        Abrir()
+        Assert.AreEqual("BD", _form.obtenerNombreBD())
+    End Sub
+
+    <Test>
+    Public Sub ElNumeroDeObservacionSigueAlMayor()
+        Abrir()
+        Assert.AreEqual(0, _form.ObtenerNumObservacion("4"))
+        Sql("INSERT INTO ObservProveedores (CodProveedor, NumObservacion) VALUES (4, 1), (4, 3), (5, 9)")
+        Assert.AreEqual(4, _form.ObtenerNumObservacion("4"))
     End Sub
 
     <Test>

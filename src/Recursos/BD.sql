@@ -8,3 +8,4 @@ CREATE TABLE PROVEEDORES (CODCLIENTE INTEGER PRIMARY KEY, TRATAMIENTO TEXT, Cuen
   Borrado INTEGER DEFAULT 0);
 CREATE TABLE Restricciones (Formulario TEXT, Modificar INTEGER);
 CREATE TABLE Traducciones (Texto TEXT, Traduccion TEXT);
+CREATE TABLE ObservProveedores (CodProveedor INTEGER, NumObservacion INTEGER);

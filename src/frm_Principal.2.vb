@@ -291,6 +291,7 @@ Partial Public Class frm_Principal
             Dim rows = From row In grid.Rows.Cast(Of DataGridViewRow)() From cell In row.Cells.Cast(Of DataGridViewCell)() Where CType(cell, DataGridViewCell).Value = TextoABuscar Select row
             If rows.Any Then
                 grid.Rows(rows.FirstOrDefault().Index).Selected = True
+                res = True
             End If
         Else
             Dim rows As IEnumerable(Of DataGridViewRow)
@@ -312,8 +313,8 @@ Partial Public Class frm_Principal
             End If
         End If
 
-        ' Reached when the column search finds no row, or after the all-cells search, returning
-        ' False.
+        ' Reached when the column search finds no row, returning False, or after the all-cells
+        ' search, returning whether a row was selected.
         Return res
     End Function
 

@@ -1,9 +1,9 @@
 ' Main supplier window: it rescales its controls through a shared resizer object whenever the user
-' finishes dragging the border or maximizes the form. It recolours the form through a shared
-' colorizer, and translates it through a language helper. The size fields are a baseline that each
-' rescale reads first and then resets. ResizeBegin records that baseline, and ResizeEnd or a
-' maximize consumes it and stores the new size. The zoom buttons and the flag show their hint
-' labels only while the pointer is over them.
+' finishes dragging the border, maximizes the form or restores it from maximized. It recolours the
+' form through a shared colorizer, and translates it through a language helper. The size fields
+' are a baseline that each rescale reads first and then resets. ResizeBegin records that baseline,
+' and ResizeEnd, a maximize or a restore consumes it and stores the new size. The zoom buttons and
+' the flag show their hint labels only while the pointer is over them.
 Option Explicit On
 
 
@@ -39,12 +39,14 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Resize fires for every size change, but only a maximize is handled here, because ResizeEnd
-    ''' does not cover it. This uses the same restore-then-rescale sequence with the flag from
-    ''' ReadInt32(2032).
+    ''' Resize fires for every size change, but only a maximize and the restore from it are handled
+    ''' here, because ResizeEnd covers neither. This uses the same restore-then-rescale sequence with
+    ''' the flag from ReadInt32(2032).
     ''' </summary>
     Private Sub OnMaximizedFormResize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Resize
-        If Me.WindowState = FormWindowState.Maximized Then
+        If Me.WindowState = FormWindowState.Maximized OrElse (Me.WindowState = FormWindowState.Normal AndAlso _lastWindowState = FormWindowState.Maximized) Then
+            ' Noted first, so that the size changes below do not count as a second restore.
+            _lastWindowState = Me.WindowState
             Dim sw As Double = Me.Width
             Dim sh As Double = Me.Height
 

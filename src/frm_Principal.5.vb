@@ -23,16 +23,19 @@ Partial Public Class frm_Principal
         Dim cadena As String = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Application.StartupPath & "\Recursos\BD.mdb;"
         Dim conn As OleDbConnection = New OleDbConnection(cadena)
         conn.Open()
-        Dim con As New ConexionBD(conn)
-        ' Sorting Codigo descending puts the highest-numbered row first, and only that row is
-        ' read.
-        Dim tr As DataTableReader = con.ConsultaBD_DataTableReader("SELECT DiscoDuro,Procesador FROM Equipos ORDER BY Codigo DESC")
-        If tr.Read = True Then
-            disco = tr("DiscoDuro")
-            procesador = tr("Procesador")
-        End If
-        ' Both values are already held in the output strings before the connection is closed.
-        conn.Close()
+        Try
+            Dim con As New ConexionBD(conn)
+            ' Sorting Codigo descending puts the highest-numbered row first, and only that row is
+            ' read.
+            Dim tr As DataTableReader = con.ConsultaBD_DataTableReader("SELECT DiscoDuro,Procesador FROM Equipos ORDER BY Codigo DESC")
+            If tr.Read = True Then
+                disco = tr("DiscoDuro")
+                procesador = tr("Procesador")
+            End If
+        Finally
+            ' Both values are already held in the output strings before the connection is closed.
+            conn.Close()
+        End Try
     End Sub
 
 End Class ' frm_Principal

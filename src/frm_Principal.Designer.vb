@@ -16,6 +16,7 @@ Partial Class frm_Principal
     Private _licenseCompany As String
     Private _originalWidth As Double
     Private _originalHeight As Double
+    Private _lastWindowState As FormWindowState
     Private _licenseSerial As String
     Private _diskAndProcessor As String
     Private _databaseName As String

@@ -454,6 +454,7 @@ Partial Public Class frm_Principal
         Else
             Dim AvisoLimite As New Avisos.frmAvisoLimite(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial, StringResourceReader.ReadString(1506))
             AvisoLimite.ShowDialog()
+            AvisoLimite.Dispose()
         End If
     End Sub
 

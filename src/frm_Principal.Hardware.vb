@@ -1,7 +1,6 @@
-' Declares the supplier form's controls for payment, tax, bank, contact and transport data, and
-' adds one routine that reads hardware details from a local Jet database. ObtenerDisco_Procesador
-' opens BD.mdb through OLE DB and queries it through ConexionBD. It returns the disk and processor
-' of the Equipos row with the highest Codigo through its ByRef parameters.
+' Reads this machine's hardware details from a local Jet database. ObtenerDisco_Procesador opens
+' BD.mdb through OLE DB and queries it through ConexionBD. It returns the disk and processor of the
+' Equipos row with the highest Codigo through its ByRef parameters.
 Imports System.Data.OleDb
 Imports System.Data
 Imports System

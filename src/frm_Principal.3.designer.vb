@@ -1,5 +1,0 @@
-Partial Class frm_Principal
-    Inherits System.Windows.Forms.Form
-
-
-End Class

@@ -223,7 +223,7 @@ Partial Public Class frm_Principal
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub OnExitClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmd_Salir.Click
-        _instance = FormHolder.Value
+        _instance = Nothing
         MyBase.Close()
     End Sub
 
@@ -328,16 +328,16 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Acts only when RowCount exceeds an embedded threshold. When CurrentRow is the same object as
-    ''' RowHolder.Value, an embedded index is used; otherwise the current index plus an embedded
-    ''' step. If(...,1,0) turns the Rows.Count check into an integer compared with an embedded
-    ''' value, and when it matches, the index becomes Rows.Count minus an embedded offset.
+    ''' Acts only when RowCount exceeds an embedded threshold. With no CurrentRow, an embedded index
+    ''' is used; otherwise the current index plus an embedded step. If(...,1,0) turns the Rows.Count
+    ''' check into an integer compared with an embedded value, and when it matches, the index becomes
+    ''' Rows.Count minus an embedded offset.
     ''' </summary>
     Private Sub OnNextRowClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSiguiente.Click
         If grid_Proveedores.RowCount > EmbeddedDataReader.ReadInt32(484) Then
             'determinar si es la última
             Dim row As Long
-            If grid_Proveedores.CurrentRow Is RowHolder.Value Then
+            If grid_Proveedores.CurrentRow Is Nothing Then
                 row = EmbeddedDataReader.ReadInt32(488)
             Else
                 row = grid_Proveedores.CurrentRow.Index + EmbeddedDataReader.ReadInt32(492)
@@ -376,7 +376,7 @@ Partial Public Class frm_Principal
     Private Sub OnPreviousRowClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAnterior.Click
         If grid_Proveedores.RowCount > EmbeddedDataReader.ReadInt32(512) Then
             Dim row As Long
-            If grid_Proveedores.CurrentRow Is RowHolder.Value Then
+            If grid_Proveedores.CurrentRow Is Nothing Then
                 row = EmbeddedDataReader.ReadInt32(516)
             Else
                 row = grid_Proveedores.CurrentRow.Index - EmbeddedDataReader.ReadInt32(520)

@@ -124,11 +124,11 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Translation is skipped when _licenseSerial equals "ESP". Otherwise a new Idiomas instance
+    ''' Translation is skipped when _translationLanguage equals "ESP". Otherwise a new Idiomas instance
     ''' translates this form using _connection.
     ''' </summary>
     Private Sub TranslateFormIfNeeded()
-        If _licenseSerial = "ESP" Then
+        If _translationLanguage = "ESP" Then
             Exit Sub
         End If
         _languages = New Utilidades.Idiomas

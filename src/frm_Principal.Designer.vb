@@ -9,15 +9,15 @@ Partial Class frm_Principal
     Private _colorSelected As Boolean
     Friend WithEvents objPanel_Empleado As PanelTactil.ObjetoPanel
     Private _connection As System.Data.OleDb.OleDbConnection
-    Private _auxOleDbConnection As System.Data.OleDb.OleDbConnection
+    Private _reportsConnection As System.Data.OleDb.OleDbConnection
     Private _resizer As Utilidades.Redimensionar
     Private _colorizer As Utilidades.Colorear
-    Private _diskPath As String
-    Private _licenseCompany As String
+    Private _disk As String
+    Private _processor As String
     Private _originalWidth As Double
     Private _originalHeight As Double
     Private _lastWindowState As FormWindowState
-    Private _licenseSerial As String
+    Private _translationLanguage As String
     Private _diskAndProcessor As String
     Private _databaseName As String
     Private _languages As Utilidades.Idiomas

@@ -1,5 +1,5 @@
-' Maintains supplier records on a form whose edit state lives in _editAction, _deleteMode and
-' _allowLimitOverride. AssignNextCode proposes a code from the highest stored one and steps it
+' Maintains supplier records on a form whose edit state lives in _editAction, _canModify and
+' _trackChanges. AssignNextCode proposes a code from the highest stored one and steps it
 ' past codes that CountCodeMatches still reports as taken. Field edits call ModoCambios to reveal
 ' the confirm/cancel frame, and the delete button sets C_ELIMINAR only on a "Profesional" licence.
 ' OnSaveClicked dispatches on _editAction, and cancelling rereads the modify restriction.
@@ -143,7 +143,7 @@ Partial Public Class frm_Principal
 
         lblPos.Text = 0
         txtObservaciones.Text = ""
-        _currentLanguage = _currentCode
+        _currentLanguage = _currentTitle
     End Sub
 
     ''' <summary>
@@ -159,12 +159,12 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' A field change enters change mode only when both _deleteMode and _allowLimitOverride are
-    ''' True; with either False, typing leaves the buttons hidden.
+    ''' A field change enters change mode only when both _canModify and _trackChanges are True;
+    ''' with either False, typing leaves the buttons hidden.
     ''' </summary>
     Private Sub HandleEditModeChangeA(sender As Object, e As EventArgs) Handles txtcodigo.TextChanged, txtNIF.TextChanged, txtBanco.TextChanged, txtTlfFijo.TextChanged, txtCP.TextChanged, txtProvincia.TextChanged, txtPoblacion.TextChanged, txtDireccion.TextChanged, txtFax.TextChanged, txtnombre.TextChanged, lblPos.TextChanged, txtFPago.TextChanged, txtObservaciones.TextChanged, txtTransporte.TextChanged, txtCuenta4.TextChanged, txtCuenta3.TextChanged, txtCuenta2.TextChanged, txtCuenta1.TextChanged, txtVencimiento3.ValueChanged, txtVencimiento2.ValueChanged, txtVencimiento1.ValueChanged, txtPago.ValueChanged, cbDescuento.ValueChanged, txtRecEquiv.TextChanged, txtImpuesto.TextChanged, txtContacto.TextChanged, txtURL.TextChanged, txtEmail.TextChanged, txtPais.TextChanged, txtCuentaBancaria.TextChanged
-        If _deleteMode = True Then
-            If _allowLimitOverride = True Then Call ModoCambios()
+        If _canModify = True Then
+            If _trackChanges = True Then Call ModoCambios()
         End If
     End Sub
 
@@ -187,11 +187,11 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Cancel redraws the current record and rereads the modify restriction for this form,
-    ''' restoring _deleteMode after the edit.
+    ''' restoring _canModify after the edit.
     ''' </summary>
     Private Sub OnFormLoad3(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         RefreshDisplay()
-        _deleteMode = _colorizer.ObtenerRestriccionModificar(Me.Name)
+        _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
     End Sub
 
     Private Sub RefreshDisplay()
@@ -203,20 +203,20 @@ Partial Public Class frm_Principal
     ''' Same gate as the TextChanged handler above.
     ''' </summary>
     Private Sub HandleEditModeChangeB(sender As Object, e As EventArgs)
-        If _deleteMode = True Then
-            If _allowLimitOverride = True Then Call ModoCambios()
+        If _canModify = True Then
+            If _trackChanges = True Then Call ModoCambios()
         End If
     End Sub
 
     Private Sub HandleEditModeChangeC(sender As Object, e As EventArgs) Handles cb_portes.SelectedIndexChanged
-        If _deleteMode = True Then
-            If _allowLimitOverride = True Then Call ModoCambios()
+        If _canModify = True Then
+            If _trackChanges = True Then Call ModoCambios()
         End If
     End Sub
 
     Private Sub HandleEditModeChangeD(sender As Object, e As EventArgs)
-        If _deleteMode = True Then
-            If _allowLimitOverride = True Then Call ModoCambios()
+        If _canModify = True Then
+            If _trackChanges = True Then Call ModoCambios()
         End If
     End Sub
 
@@ -231,7 +231,7 @@ Partial Public Class frm_Principal
                         RefreshDisplay()
                         ' Only the C_LEER branch rereads the modify restriction after a successful
                         ' save.
-                        _deleteMode = _colorizer.ObtenerRestriccionModificar(Me.Name)
+                        _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
                     End If
                 Else
                     MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByCode(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
@@ -256,7 +256,7 @@ Partial Public Class frm_Principal
         ' Any licence type other than exactly "Profesional" opens the modal notice instead of
         ' entering delete mode.
         If Tratamiento <> "Profesional" Then
-            Dim frmModCaducado As New Avisos.frmModCaducado(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial)
+            Dim frmModCaducado As New Avisos.frmModCaducado(_connection, _disk, _processor, _resizer, _translationLanguage)
             frmModCaducado.ShowDialog()
         Else
             ' ModoCambios runs first because it hides lblMensajeEliminar and would otherwise leave
@@ -337,7 +337,7 @@ Partial Public Class frm_Principal
     ''' change gate stays closed while the boxes are filled and opens afterwards.
     ''' </summary>
     Public Sub MostrarEmpleado()
-        _allowLimitOverride = False
+        _trackChanges = False
         ClearFields()
         _editAction = ""
 
@@ -360,7 +360,7 @@ Partial Public Class frm_Principal
             End If
         End If
 
-        _allowLimitOverride = True
+        _trackChanges = True
     End Sub
 
     ''' <summary>

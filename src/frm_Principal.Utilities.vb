@@ -28,8 +28,8 @@ Partial Public Class frm_Principal
 
                 picFoto.Tag = s
                 picFoto.Load(s)
-                If _deleteMode Then
-                    If _allowLimitOverride Then
+                If _canModify Then
+                    If _trackChanges Then
                         ModoCambios()
                     End If
                 End If
@@ -44,7 +44,7 @@ Partial Public Class frm_Principal
     Private Sub SaveRecord()
 
         Dim qery As String = "UPDATE Configuracion SET Sql='" & EmbeddedDataReader.ReadInt32(1076) & "' WHERE campo='Lopd'"
-        _database.Update_BD_Local(StringResourceReader.ReadString(3136), qery, _currentCode, _isNew, "WHERE Campo ='Lopd' AND Sql='" & _lastRecordId, True, CStr(EmbeddedDataReader.ReadInt32(1084)), "", "", _currentRecordId)
+        _database.Update_BD_Local(StringResourceReader.ReadString(3136), qery, _currentTitle, _isMigrated, "WHERE Campo ='Lopd' AND Sql='" & _lastRecordId, True, CStr(EmbeddedDataReader.ReadInt32(1084)), "", "", _currentRecordId)
 
         cargarGridProveedores()
         MostrarEmpleado()
@@ -127,7 +127,7 @@ Partial Public Class frm_Principal
         Dim tipoLic As String
         tipoLic = _licenseChecker.ObtenerTipoLic
         If tipoLic = StringResourceReader.ReadString(2504) Then
-            Dim modAvisos As New Avisos.frmModCaducado(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial)
+            Dim modAvisos As New Avisos.frmModCaducado(_connection, _disk, _processor, _resizer, _translationLanguage)
             modAvisos.ShowDialog()
 
             Exit Sub
@@ -230,8 +230,8 @@ Partial Public Class frm_Principal
                 picColor.BackColor = colorDialogo.Color
                 lblEjemploColor.BackColor = colorDialogo.Color
 
-                If _deleteMode Then
-                    If _allowLimitOverride Then
+                If _canModify Then
+                    If _trackChanges Then
                         ModoCambios()
                     End If
                 End If
@@ -272,7 +272,7 @@ Partial Public Class frm_Principal
 
     Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles Me.Shown
         If IsLicenseValid() = True Then
-            Dim modAvisos As New Avisos.frmModCaducado(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial)
+            Dim modAvisos As New Avisos.frmModCaducado(_connection, _disk, _processor, _resizer, _translationLanguage)
             modAvisos.ShowDialog()
             _instance = Nothing
             Me.Close()
@@ -319,7 +319,7 @@ Partial Public Class frm_Principal
 
     Public Sub AbroConexionInformes()
         Dim cadena As String = "Provider=vfpoledb ;Data Source=" & vbCrLf
-        _auxOleDbConnection = New OleDbConnection(cadena)
+        _reportsConnection = New OleDbConnection(cadena)
     End Sub
 
 
@@ -339,15 +339,15 @@ Partial Public Class frm_Principal
 
     Public Sub lanzarPrincipal()
 
-        _allowLimitOverride = True
+        _trackChanges = True
 
         InitializeComponent()
         tmrIdiomas.Enabled = True
 
         'Rescatamos el idioma con el que hay que colorear el formulario
         '////////////////////////////////////////////////////////////////
-        _allowLimitOverride = False
-        _colorizer = New Utilidades.Colorear(_connection, _diskPath, _licenseCompany, System.Reflection.Assembly.GetExecutingAssembly().GetName.Name & "-" & Me.GetType.ToString)
+        _trackChanges = False
+        _colorizer = New Utilidades.Colorear(_connection, _disk, _processor, System.Reflection.Assembly.GetExecutingAssembly().GetName.Name & "-" & Me.GetType.ToString)
         _colorizer.ColorearFormulario(Me)
 
         _resizer.ObtenerDimensiones(_originalWidth, _originalHeight)
@@ -355,7 +355,7 @@ Partial Public Class frm_Principal
         _originalWidth = Me.Width
         _originalHeight = Me.Height
 
-        _deleteMode = _colorizer.ObtenerRestriccionModificar(Me.Name)
+        _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
     End Sub
 
     Public Function obtenerNombreBD() As String

@@ -37,13 +37,13 @@ Partial Public Class frm_Principal
     ' ''' se esta haciendo SELECT.
     ' ''' </summary>
     ' ''' <remarks></remarks>
-    Private _isNew As Boolean = EmbeddedDataReader.ReadInt32(2096) <> 0
+    Private _isMigrated As Boolean = EmbeddedDataReader.ReadInt32(2096) <> 0
 
     ' ''' <summary>
     ' ''' Titulo al que se le están haciendo los select a la BD.
     ' ''' </summary>
     ' ''' <remarks></remarks>
-    Private _currentCode As String = ""
+    Private _currentTitle As String = ""
 
     ''' <summary>
     ''' Overwritten by LoadEmployeeId with one column of its query's first row, converted with CLng.
@@ -53,9 +53,9 @@ Partial Public Class frm_Principal
 
     Private _currentName As String = ""
 
-    Private _deleteMode As Boolean = EmbeddedDataReader.ReadInt32(2104) <> 0
+    Private _canModify As Boolean = EmbeddedDataReader.ReadInt32(2104) <> 0
 
-    Private _allowLimitOverride As Boolean = EmbeddedDataReader.ReadInt32(2108) <> 0
+    Private _trackChanges As Boolean = EmbeddedDataReader.ReadInt32(2108) <> 0
 
     Private _currentLanguage As String = ""
 
@@ -97,11 +97,11 @@ Partial Public Class frm_Principal
 
         ' Asignar a variables los datos de conexion y disco-procesador
         _connection = conexion
-        Me._diskPath = disco
-        Me._licenseCompany = proc
+        Me._disk = disco
+        Me._processor = proc
         Me._resizer = tamaño
-        Me._licenseSerial = idiomaTrad
-        Me._diskAndProcessor = Me._diskPath + Me._licenseCompany
+        Me._translationLanguage = idiomaTrad
+        Me._diskAndProcessor = Me._disk + Me._processor
 
         AbroConexionInformes()
 
@@ -113,15 +113,15 @@ Partial Public Class frm_Principal
     End Sub
 
     ''' <summary>
-    ''' Resolves the disk and processor itself by passing _diskPath and _licenseCompany to
+    ''' Resolves the disk and processor itself by passing _disk and _processor to
     ''' ObtenerDisco_Procesador before they are joined. It then opens its own ConexionBD and builds
     ''' a Redimensionar from that connection instead of receiving one.
     ''' </summary>
     Public Sub New()
 
         ' Obtener el disco y procesador de la BD
-        ObtenerDisco_Procesador(Me._diskPath, Me._licenseCompany)
-        Me._diskAndProcessor = Me._diskPath + Me._licenseCompany
+        ObtenerDisco_Procesador(Me._disk, Me._processor)
+        Me._diskAndProcessor = Me._disk + Me._processor
 
         AbroConexionInformes()
 
@@ -135,7 +135,7 @@ Partial Public Class frm_Principal
         Me._databaseName = obtenerNombreBD()
 
         ' Redimensionar
-        _resizer = New Redimensionar(_connection, Me._diskPath, Me._licenseCompany)
+        _resizer = New Redimensionar(_connection, Me._disk, Me._processor)
 
         lanzarPrincipal()
         TranslateFormIfNeeded()
@@ -183,33 +183,33 @@ Partial Public Class frm_Principal
     ''' <remarks></remarks>
     Public Sub CargarDatosMigracion()
 
-        _currentCode = ""
+        _currentTitle = ""
 
-        _isNew = EmbeddedDataReader.ReadInt32(44) <> 0
+        _isMigrated = EmbeddedDataReader.ReadInt32(44) <> 0
 
         Dim M_rPeticion As DataTableReader
         M_rPeticion = _database.ConsultaBD_DataTableReader(StringResourceReader.ReadString(517))
         If M_rPeticion.Read Then
             If IsDBNull(M_rPeticion(StringResourceReader.ReadString(610))) Then
-                _isNew = EmbeddedDataReader.ReadInt32(48) <> 0
-                _currentCode = ""
+                _isMigrated = EmbeddedDataReader.ReadInt32(48) <> 0
+                _currentTitle = ""
             Else
 
                 ' These are separate Ifs, not ElseIf. If two of the compared values coincide, the
-                ' last matching If decides _isNew and _currentCode.
+                ' last matching If decides _isMigrated and _currentTitle.
                 If M_rPeticion(StringResourceReader.ReadString(610)) = "" Then
-                    _isNew = EmbeddedDataReader.ReadInt32(56) <> 0
-                    _currentCode = ""
+                    _isMigrated = EmbeddedDataReader.ReadInt32(56) <> 0
+                    _currentTitle = ""
                 End If
 
                 If M_rPeticion(StringResourceReader.ReadString(610)) = StringResourceReader.ReadString(633) Then
-                    _isNew = EmbeddedDataReader.ReadInt32(64) <> 0
-                    _currentCode = M_rPeticion(StringResourceReader.ReadString(636))
+                    _isMigrated = EmbeddedDataReader.ReadInt32(64) <> 0
+                    _currentTitle = M_rPeticion(StringResourceReader.ReadString(636))
                 End If
 
                 If M_rPeticion(StringResourceReader.ReadString(610)) = StringResourceReader.ReadString(661) Then
-                    _isNew = EmbeddedDataReader.ReadInt32(72) <> 0
-                    _currentCode = M_rPeticion(StringResourceReader.ReadString(636))
+                    _isMigrated = EmbeddedDataReader.ReadInt32(72) <> 0
+                    _currentTitle = M_rPeticion(StringResourceReader.ReadString(636))
                 End If
             End If
 
@@ -240,7 +240,7 @@ Partial Public Class frm_Principal
 
         ' Built after _database is replaced, so the limit check queries through the same
         ' ConexionBD as the loaders below.
-        _licenseChecker = New Utilidades1(_database, Me._diskPath, Me._licenseCompany, _databaseName, Application.StartupPath)
+        _licenseChecker = New Utilidades1(_database, Me._disk, Me._processor, _databaseName, Application.StartupPath)
 
         LoadEmployeeId()
 
@@ -318,12 +318,12 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Gets the form from ConfRegional.frm_Principal.Instance, passing this form's connection,
-    ''' paths, resizer and _licenseSerial. Show opens it modelessly, so this form stays usable
-    ''' alongside it.
+    ''' disk, processor, resizer and _translationLanguage. Show opens it modelessly, so this form
+    ''' stays usable alongside it.
     ''' </summary>
     Private Sub OnOpenRegionalConfig(ByVal sender As System.Object, ByVal e As EventArgs) Handles Bandera.Click
         Dim C_configuracionRegional As ConfRegional.frm_Principal
-        C_configuracionRegional = ConfRegional.frm_Principal.Instance(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial)
+        C_configuracionRegional = ConfRegional.frm_Principal.Instance(_connection, _disk, _processor, _resizer, _translationLanguage)
         C_configuracionRegional.Show()
     End Sub
 
@@ -428,7 +428,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Asks _licenseChecker about the resource-named item kind. When the Boolean-as-integer result
-    ''' equals the embedded value, it sets the delete flag and message label, clears the fields,
+    ''' equals the embedded value, it sets the modify flag and the delete message's visibility, clears the fields,
     ''' assigns the next code, focuses the name box and records the edit action. Otherwise
     ''' frmAvisoLimite opens with ShowDialog, which blocks this form until the notice closes.
     ''' </summary>
@@ -436,7 +436,7 @@ Partial Public Class frm_Principal
         'crear proveedor
         If If(_licenseChecker.ComprobarLimiteItems(StringResourceReader.ReadString(1506)), 1, 0) = EmbeddedDataReader.ReadInt32(552) Then
 
-            _deleteMode = EmbeddedDataReader.ReadInt32(556) <> 0
+            _canModify = EmbeddedDataReader.ReadInt32(556) <> 0
 
             lblMensajeEliminar.Visible = EmbeddedDataReader.ReadInt32(560) <> 0
 
@@ -452,7 +452,7 @@ Partial Public Class frm_Principal
             _editAction = StringResourceReader.ReadString(1529)
 
         Else
-            Dim AvisoLimite As New Avisos.frmAvisoLimite(_connection, _diskPath, _licenseCompany, _resizer, _licenseSerial, StringResourceReader.ReadString(1506))
+            Dim AvisoLimite As New Avisos.frmAvisoLimite(_connection, _disk, _processor, _resizer, _translationLanguage, StringResourceReader.ReadString(1506))
             AvisoLimite.ShowDialog()
             AvisoLimite.Dispose()
         End If

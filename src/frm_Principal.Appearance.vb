@@ -24,7 +24,7 @@ Partial Public Class frm_Principal
     ''' calling the resizer. For example, a drag from 800x600 to 1000x750 passes 800, 600, 1000,
     ''' 750. The last argument is whether ReadInt32(2024) is non-zero.
     ''' </summary>
-    Private Sub OnFormResize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub OnFormResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Dim sw As Double = Me.Width
         Dim sh As Double = Me.Height
 

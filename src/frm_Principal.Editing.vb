@@ -1,6 +1,6 @@
 ' Maintains supplier records on a form whose edit state lives in _editAction, _canModify and
 ' _trackChanges. AssignNextCode proposes a code from the highest stored one and steps it
-' past codes that CountCodeMatches still reports as taken. Field edits call ModoCambios to reveal
+' past codes that FindStoredCode still reports as taken. Field edits call ModoCambios to reveal
 ' the confirm/cancel frame, and the delete button sets C_ELIMINAR only on a "Profesional" licence.
 ' OnSaveClicked dispatches on _editAction, and cancelling rereads the modify restriction.
 ' BuscarEnGrid selects the first grid row matching one or two search texts.
@@ -55,19 +55,19 @@ Partial Public Class frm_Principal
 
         ' Comprobar si el código existe en la tabla, para así, incrementarlo;
 
-        Dim existe As Long = CountCodeMatches(txtCodigo.Text)
+        Dim existe As Long = FindStoredCode(txtCodigo.Text)
 
         ' When the lookup returns a match, the box takes the returned value; if that is still
-        ' matched, the code counts upward from one past it until CountCodeMatches returns 0, so
+        ' matched, the code counts upward from one past it until FindStoredCode returns 0, so
         ' the loop ends only on an unmatched code.
         If existe > 0 Then
             txtCodigo.Text = existe
 
-            If CountCodeMatches(txtCodigo.Text) > 0 Then
+            If FindStoredCode(txtCodigo.Text) > 0 Then
                 Dim cod As Long = existe + 1
                 txtCodigo.Text = cod
 
-                While CountCodeMatches(txtCodigo.Text) > 0
+                While FindStoredCode(txtCodigo.Text) > 0
 
                     cod = cod + 1
                     txtCodigo.Text = cod
@@ -84,13 +84,13 @@ Partial Public Class frm_Principal
     ''' _lastRecordId, or 0 when no row matches; single quotes in the code are doubled before being
     ''' placed in the SQL text.
     ''' </summary>
-    Private Function CountCodeMatches(cod As String) As Long
+    Private Function FindStoredCode(cod As String) As Long
         Dim reader As DataTableReader = _database.ConsultaBD_DataTableReader("SELECT CODCLIENTE FROM PROVEEDORES WHERE CODCLIENTE='" & Replace(cod, "'", "''") & "'AND TRATAMIENTO='" & _lastRecordId & "'")
 
-        CountCodeMatches = 0
+        FindStoredCode = 0
 
         If reader.Read Then
-            CountCodeMatches = reader("CODCLIENTE")
+            FindStoredCode = reader("CODCLIENTE")
         End If
 
         ' The reader is closed here, so callers get only the returned number.
@@ -162,7 +162,7 @@ Partial Public Class frm_Principal
     ''' A field change enters change mode only when both _canModify and _trackChanges are True;
     ''' with either False, typing leaves the buttons hidden.
     ''' </summary>
-    Private Sub HandleEditModeChangeA(sender As Object, e As EventArgs) Handles txtcodigo.TextChanged, txtNIF.TextChanged, txtBanco.TextChanged, txtTlfFijo.TextChanged, txtCP.TextChanged, txtProvincia.TextChanged, txtPoblacion.TextChanged, txtDireccion.TextChanged, txtFax.TextChanged, txtnombre.TextChanged, lblPos.TextChanged, txtFPago.TextChanged, txtObservaciones.TextChanged, txtTransporte.TextChanged, txtCuenta4.TextChanged, txtCuenta3.TextChanged, txtCuenta2.TextChanged, txtCuenta1.TextChanged, txtVencimiento3.ValueChanged, txtVencimiento2.ValueChanged, txtVencimiento1.ValueChanged, txtPago.ValueChanged, cbDescuento.ValueChanged, txtRecEquiv.TextChanged, txtImpuesto.TextChanged, txtContacto.TextChanged, txtURL.TextChanged, txtEmail.TextChanged, txtPais.TextChanged, txtCuentaBancaria.TextChanged
+    Private Sub OnFieldChanged(sender As Object, e As EventArgs) Handles txtcodigo.TextChanged, txtNIF.TextChanged, txtBanco.TextChanged, txtTlfFijo.TextChanged, txtCP.TextChanged, txtProvincia.TextChanged, txtPoblacion.TextChanged, txtDireccion.TextChanged, txtFax.TextChanged, txtnombre.TextChanged, lblPos.TextChanged, txtFPago.TextChanged, txtObservaciones.TextChanged, txtTransporte.TextChanged, txtCuenta4.TextChanged, txtCuenta3.TextChanged, txtCuenta2.TextChanged, txtCuenta1.TextChanged, txtVencimiento3.ValueChanged, txtVencimiento2.ValueChanged, txtVencimiento1.ValueChanged, txtPago.ValueChanged, cbDescuento.ValueChanged, txtRecEquiv.TextChanged, txtImpuesto.TextChanged, txtContacto.TextChanged, txtURL.TextChanged, txtEmail.TextChanged, txtPais.TextChanged, txtCuentaBancaria.TextChanged
         If _canModify = True Then
             If _trackChanges = True Then Call ModoCambios()
         End If
@@ -189,7 +189,7 @@ Partial Public Class frm_Principal
     ''' Cancel redraws the current record and rereads the modify restriction for this form,
     ''' restoring _canModify after the edit.
     ''' </summary>
-    Private Sub OnFormLoad3(sender As Object, e As EventArgs) Handles cmdCancelar.Click
+    Private Sub OnCancelClicked(sender As Object, e As EventArgs) Handles cmdCancelar.Click
         RefreshDisplay()
         _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class frm_Principal
         End If
     End Sub
 
-    Private Sub HandleEditModeChangeC(sender As Object, e As EventArgs) Handles cb_portes.SelectedIndexChanged
+    Private Sub OnPortesChanged(sender As Object, e As EventArgs) Handles cb_portes.SelectedIndexChanged
         If _canModify = True Then
             If _trackChanges = True Then Call ModoCambios()
         End If
@@ -223,7 +223,7 @@ Partial Public Class frm_Principal
     Private Sub OnSaveClicked(sender As Object, e As EventArgs) Handles cmdAceptar.Click
         ' For C_LEER and C_MODIFICANDO the save goes ahead only when the code lookup returns 0;
         ' any other value shows a message built from the name looked up for that value.
-        Dim cambio As Long = CountCodeMatches(txtcodigo.Text)
+        Dim cambio As Long = FindStoredCode(txtcodigo.Text)
         Select Case _editAction
             Case C_LEER
                 If cambio = 0 Then
@@ -242,10 +242,10 @@ Partial Public Class frm_Principal
                 Else
                     MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByCode(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
                 End If
-            ' Deletion calls SaveRecord and redraws without the code lookup; when _editAction
+            ' Deletion calls DeleteRecord and redraws without the code lookup; when _editAction
             ' holds any value not listed here, clicking does nothing.
             Case C_ELIMINAR
-                SaveRecord()
+                DeleteRecord()
                 RefreshDisplay()
         End Select
     End Sub
@@ -390,7 +390,7 @@ Partial Public Class frm_Principal
     ''' <summary>
     ''' A click on the photo box opens the photo selection.
     ''' </summary>
-    Private Sub OnRefreshClicked(sender As Object, e As EventArgs) Handles picFoto.Click
+    Private Sub OnPhotoClicked(sender As Object, e As EventArgs) Handles picFoto.Click
         SelectPhoto()
     End Sub
 End Class

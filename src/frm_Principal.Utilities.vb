@@ -41,10 +41,10 @@ Partial Public Class frm_Principal
     End Sub
 
 
-    Private Sub SaveRecord()
+    Private Sub DeleteRecord()
 
-        Dim qery As String = "UPDATE Configuracion SET Sql='" & EmbeddedDataReader.ReadInt32(1076) & "' WHERE campo='Lopd'"
-        _database.Update_BD_Local(StringResourceReader.ReadString(3136), qery, _currentTitle, _isMigrated, "WHERE Campo ='Lopd' AND Sql='" & _lastRecordId, True, CStr(EmbeddedDataReader.ReadInt32(1084)), "", "", _currentRecordId)
+        Dim query As String = "UPDATE Configuracion SET Sql='" & EmbeddedDataReader.ReadInt32(1076) & "' WHERE campo='Lopd'"
+        _database.Update_BD_Local(StringResourceReader.ReadString(3136), query, _currentTitle, _isMigrated, "WHERE Campo ='Lopd' AND Sql='" & _lastRecordId, True, CStr(EmbeddedDataReader.ReadInt32(1084)), "", "", _currentRecordId)
 
         cargarGridProveedores()
         MostrarEmpleado()
@@ -160,17 +160,17 @@ Partial Public Class frm_Principal
 
     End Sub
 
-    Private Sub OnDigitsKeyPressOne(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFax.KeyPress
+    Private Sub OnFaxKeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtFax.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoSoloNumeros(e.KeyChar)
     End Sub
 
-    Private Sub OnDigitsKeyPressTwo(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTlfFijo.KeyPress
+    Private Sub OnPhoneKeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtTlfFijo.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoSoloNumeros(e.KeyChar)
     End Sub
 
-    Private Sub OnDigitsKeyPressThree(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCP.KeyPress, txtCuenta4.KeyPress, txtCuenta3.KeyPress, txtCuenta2.KeyPress, txtCuenta1.KeyPress, txtVencimiento3.KeyPress, txtVencimiento2.KeyPress, txtVencimiento1.KeyPress, txtPago.KeyPress
+    Private Sub OnNumberKeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtCP.KeyPress, txtCuenta4.KeyPress, txtCuenta3.KeyPress, txtCuenta2.KeyPress, txtCuenta1.KeyPress, txtVencimiento3.KeyPress, txtVencimiento2.KeyPress, txtVencimiento1.KeyPress, txtPago.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoSoloNumeros(e.KeyChar)
     End Sub
@@ -255,17 +255,17 @@ Partial Public Class frm_Principal
         If Val(lblPos.Text) < 1 Then bt_botonAnt.Visible = False
     End Sub
 
-    Private Sub OnNumericKeyPressOne(sender As Object, e As KeyPressEventArgs) Handles txtRecEquiv.KeyPress
+    Private Sub OnSurchargeKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtRecEquiv.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoNumerico(e.KeyChar, sender)
     End Sub
 
-    Private Sub OnNumericKeyPressTwo(sender As Object, e As KeyPressEventArgs) Handles txtImpuesto.KeyPress
+    Private Sub OnTaxKeyPress(sender As Object, e As KeyPressEventArgs) Handles txtImpuesto.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoNumerico(e.KeyChar, sender)
     End Sub
 
-    Private Sub OnDigitsKeyPressFour(sender As Object, e As KeyPressEventArgs) Handles cbDescuento.KeyPress
+    Private Sub OnDiscountKeyPress(sender As Object, e As KeyPressEventArgs) Handles cbDescuento.KeyPress
         Dim c As New Utilidades.Comprobaciones
         e.KeyChar = c.textoSoloNumeros(e.KeyChar)
     End Sub
@@ -292,7 +292,7 @@ Partial Public Class frm_Principal
         Return devolver
     End Function
 
-    Private Sub OnPaintForm(sender As Object, e As PaintEventArgs) Handles fr_cabecera.Paint
+    Private Sub OnHeaderPaint(sender As Object, e As PaintEventArgs) Handles fr_cabecera.Paint
 
     End Sub
 

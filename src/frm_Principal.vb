@@ -46,8 +46,8 @@ Partial Public Class frm_Principal
     Private _currentTitle As String = ""
 
     ''' <summary>
-    ''' Overwritten by LoadEmployeeId with one column of its query's first row, converted with CLng.
-    ''' It keeps this starting value when that query returns no rows.
+    ''' Overwritten by LoadCurrentRecordId with one column of its query's first row, converted with
+    ''' CLng. It keeps this starting value when that query returns no rows.
     ''' </summary>
     Private _currentRecordId As Long = EmbeddedDataReader.ReadInt32(2100)
 
@@ -89,7 +89,7 @@ Partial Public Class frm_Principal
 
     ''' <summary>
     ''' Builds the form over a connection the caller supplies and reuses the caller's Redimensionar.
-    ''' _diskAndProcessor is the disk and processor strings joined, and LoadEmployeeId places it
+    ''' _diskAndProcessor is the disk and processor strings joined, and LoadCurrentRecordId places it
     ''' inside its query text.
     ''' </summary>
     Public Sub New(ByVal conexion As OleDbConnection, ByVal disco As String, ByVal proc As String,
@@ -150,7 +150,7 @@ Partial Public Class frm_Principal
     ''' back, one of its columns becomes _currentRecordId; with no row the field keeps its previous
     ''' value.
     ''' </summary>
-    Private Sub LoadEmployeeId()
+    Private Sub LoadCurrentRecordId()
         Dim M_rPeticion As DataTableReader
         M_rPeticion = _database.ConsultaBD_DataTableReader(StringResourceReader.ReadString(203) & _diskAndProcessor & StringResourceReader.ReadString(328))
         If M_rPeticion.Read Then
@@ -242,7 +242,7 @@ Partial Public Class frm_Principal
         ' ConexionBD as the loaders below.
         _licenseChecker = New Utilidades1(_database, Me._disk, Me._processor, _databaseName, Application.StartupPath)
 
-        LoadEmployeeId()
+        LoadCurrentRecordId()
 
         ' Cargar los datos de si estamos en migrado o no.
         CargarDatosMigracion()

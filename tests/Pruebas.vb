@@ -251,15 +251,15 @@ Public Class Pruebas
     Public Sub FiltranLasTeclas()
         Abrir()
         Dim tecla As New KeyPressEventArgs("a"c)
-        Llamar("OnDigitsKeyPressOne", Caja("txtFax"), tecla)
+        Llamar("OnFaxKeyPress", Caja("txtFax"), tecla)
         Assert.AreEqual(ChrW(0), tecla.KeyChar)
         Caja("txtImpuesto").Text = "21"
         tecla = New KeyPressEventArgs(","c)
-        Llamar("OnNumericKeyPressTwo", Caja("txtImpuesto"), tecla)
+        Llamar("OnTaxKeyPress", Caja("txtImpuesto"), tecla)
         Assert.AreEqual(","c, tecla.KeyChar)
         Caja("txtImpuesto").Text = "21,5"
         tecla = New KeyPressEventArgs(","c)
-        Llamar("OnNumericKeyPressTwo", Caja("txtImpuesto"), tecla)
+        Llamar("OnTaxKeyPress", Caja("txtImpuesto"), tecla)
         Assert.AreEqual(ChrW(0), tecla.KeyChar)
     End Sub
 
@@ -270,7 +270,7 @@ Public Class Pruebas
         Dim antes As Rectangle = codigo.Bounds
         Llamar("RememberFormSize", _form, EventArgs.Empty)
         _form.Size = New Size(_form.Width * 2, _form.Height * 2)
-        Llamar("OnFormResize", _form, EventArgs.Empty)
+        Llamar("OnFormResizeEnd", _form, EventArgs.Empty)
         Assert.AreEqual(antes.Left * 2, codigo.Left, 2)
         Assert.AreEqual(antes.Width * 2, codigo.Width, 2)
     End Sub

@@ -288,7 +288,7 @@ Partial Public Class frm_Principal
         ' With no column given, every cell is compared for exact equality with the search text and
         ' the first row that contains a matching cell is selected.
         If Columna = String.Empty Then
-            Dim rows = From row In grid.Rows.Cast(Of DataGridViewRow)() From cell In row.Cells.Cast(Of DataGridViewCell)() Where CType(cell, DataGridViewCell).Value = TextoABuscar Select row
+            Dim rows = From row In grid.Rows.Cast(Of DataGridViewRow)() From cell In row.Cells.Cast(Of DataGridViewCell)() Where cell.Value = TextoABuscar Select row
             If rows.Any Then
                 grid.Rows(rows.FirstOrDefault().Index).Selected = True
                 res = True

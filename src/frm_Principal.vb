@@ -270,10 +270,7 @@ Partial Public Class frm_Principal
 
         ' The query text comes whole from the string resources, and the DataTable is bound
         ' directly, so the grid columns follow the query's result columns.
-        Dim Texto As String = StringResourceReader.ReadString(671)
-
-        Dim Tabla As DataTable = _database.ConsultaBD_DataTable(Texto)
-        Me.grid_Proveedores.DataSource = Tabla
+        Me.grid_Proveedores.DataSource = _database.ConsultaBD_DataTable(StringResourceReader.ReadString(671))
 
         'Ocultamos las columnas que no nos sirven.
         For ID As Integer = EmbeddedDataReader.ReadInt32(84) To Me.grid_Proveedores.Columns.Count - EmbeddedDataReader.ReadInt32(80) Step EmbeddedDataReader.ReadInt32(112)
@@ -322,9 +319,7 @@ Partial Public Class frm_Principal
     ''' stays usable alongside it.
     ''' </summary>
     Private Sub OnOpenRegionalConfig(ByVal sender As System.Object, ByVal e As EventArgs) Handles Bandera.Click
-        Dim C_configuracionRegional As ConfRegional.frm_Principal
-        C_configuracionRegional = ConfRegional.frm_Principal.Instance(_connection, _disk, _processor, _resizer, _translationLanguage)
-        C_configuracionRegional.Show()
+        ConfRegional.frm_Principal.Instance(_connection, _disk, _processor, _resizer, _translationLanguage).Show()
     End Sub
 
     ''' <summary>

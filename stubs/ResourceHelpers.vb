@@ -1,6 +1,6 @@
 ' Stand-in for the readers of the program's hidden values. The original reads them from embedded
 ' data that this project does not have; this stand-in decodes nothing and holds none of them: every
-' number is 0 and every text is "". The README names the jobs that this stops.
+' number is 0 and every text is "". The README says what this stops.
 Namespace Global.ResourceHelpers
 
     Public Module EmbeddedDataReader

@@ -234,13 +234,13 @@ Partial Public Class frm_Principal
                         _canModify = _colorizer.ObtenerRestriccionModificar(Me.Name)
                     End If
                 Else
-                    MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByCode(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
+                    MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByAccount(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
                 End If
             Case C_MODIFICANDO
                 If cambio = 0 Then
                     If guardar_datos() Then RefreshDisplay()
                 Else
-                    MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByCode(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
+                    MsgBox("ERROR INTERNO: No se ha portar del estado... " & GetNameByAccount(Str(cambio)), MsgBoxStyle.Exclamation, "Proveedores")
                 End If
             ' Deletion calls DeleteRecord and redraws without the code lookup; when _editAction
             ' holds any value not listed here, clicking does nothing.

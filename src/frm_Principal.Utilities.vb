@@ -199,7 +199,7 @@ Partial Public Class frm_Principal
         End If
     End Function
 
-    Private Function GetNameByCode(cCuentaReparto As String) As String
+    Private Function GetNameByAccount(cCuentaReparto As String) As String
         'Consultamos el nombre del proveedor de la cuenta indicada
         '////////////////////////////////////////////////////////////////////////////////////////////////
         Dim DescProveedor As String = ""
